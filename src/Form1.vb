@@ -21,14 +21,14 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Bt_com.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\Pow_off.gif")
-        PB03.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\10n.gif")
-        PB02.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\10n.gif")
-        PB01.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\100.gif")
-        PB00.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\t.gif")
+        Bt_com.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/Pow_off.gif")
+        PB03.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/10n.gif")
+        PB02.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/10n.gif")
+        PB01.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/100.gif")
+        PB00.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/t.gif")
 
-        PB_F.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\F_ON.gif")
-        PB_R.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\R_OFF.gif")
+        PB_F.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/F_ON.gif")
+        PB_R.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/R_OFF.gif")
 
 
         ' These flags must hold numeric text before the first tick, since their designer text
@@ -178,12 +178,12 @@ Public Class Form1
         ' next packet.
         If Lb_FR.Text = 0 Then
             Lb_FR.Text = "1"
-            PB_F.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\F_OFF.gif")
-            PB_R.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\R_ON.gif")
+            PB_F.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/F_OFF.gif")
+            PB_R.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/R_ON.gif")
         Else
             Lb_FR.Text = "0"
-            PB_F.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\F_ON.gif")
-            PB_R.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\R_OFF.gif")
+            PB_F.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/F_ON.gif")
+            PB_R.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/R_OFF.gif")
         End If
 
     End Sub
@@ -317,7 +317,7 @@ Public Class Form1
                 Lb_PWM_C.Text = "0"
                 F_Tx1.Text = "1"
                 SerialPort1.Open()
-                Bt_com.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\Pow_on.gif")
+                Bt_com.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/Pow_on.gif")
                 Tx_com1.Text = Lb_com3.Text + " で通信中"
                 Lb1_a.Text = "0"
 
@@ -327,7 +327,7 @@ Public Class Form1
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "エラー")
-                Bt_com.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\Pow_off.gif")
+                Bt_com.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/Pow_off.gif")
 
             End Try
 
@@ -427,7 +427,7 @@ Public Class Form1
         ' F_Tx1 to "0".
         If F_Tx1.Text = 0 Then
 
-            Bt_com.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\images\Pow_off.gif")
+            Bt_com.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/Pow_off.gif")
 
             Try
                 SerialPort1.Close()
@@ -586,17 +586,17 @@ Public Class Form1
         Dim DB As Integer = CInt(Tx_a.Substring(1, 1))    ' 10の位を取り出します
         Dim DC As Integer = CInt(Tx_a.Substring(0, 1))    ' 100の位を取り出します
 
-        Dim N0 As String = "\images\100.gif"
-        Dim N1 As String = "\images\101.gif"
-        Dim N2 As String = "\images\102.gif"
-        Dim N3 As String = "\images\103.gif"
-        Dim N4 As String = "\images\104.gif"
-        Dim N5 As String = "\images\105.gif"
-        Dim N6 As String = "\images\106.gif"
-        Dim N7 As String = "\images\107.gif"
-        Dim N8 As String = "\images\108.gif"
-        Dim N9 As String = "\images\109.gif"
-        Dim Nn As String = "\images\10n.gif"
+        Dim N0 As String = "/images/100.gif"
+        Dim N1 As String = "/images/101.gif"
+        Dim N2 As String = "/images/102.gif"
+        Dim N3 As String = "/images/103.gif"
+        Dim N4 As String = "/images/104.gif"
+        Dim N5 As String = "/images/105.gif"
+        Dim N6 As String = "/images/106.gif"
+        Dim N7 As String = "/images/107.gif"
+        Dim N8 As String = "/images/108.gif"
+        Dim N9 As String = "/images/109.gif"
+        Dim Nn As String = "/images/10n.gif"
 
         ' *****************************************************
         ' *   1の位 表示
