@@ -48,6 +48,7 @@ Public Class Form1
         Lb_Tx1b.Text = "0"
 
         Lb_TB1.Text = "0"
+        a_100F.Text = "0"
 
         Lb_PA1.Text = "0"
         Lb_PA2.Text = "0"
