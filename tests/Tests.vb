@@ -127,6 +127,8 @@ Module Tests
         F.CBox1.SelectedIndex = 2
         Throttle("98", 1, "100")
         Throttle("100", 1, "100")
+        F.CBox2.SelectedIndex = 5
+        Throttle("98", 1, "100")
         Raise(F.Bt_powU, "OnMouseUp", Left)
         Throttle("50", 1, "50")
     End Sub
