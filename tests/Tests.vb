@@ -96,9 +96,7 @@ Module Tests
 
     Sub Throttle(ByVal start As String, ByVal ticks As Integer, ByVal expected As String)
         F.Lb1_a.Text = start
-        For i As Integer = 1 To ticks
-            Tick(F.Timer1)
-        Next
+        Tick(F.Timer1, ticks)
         Check(F.Lb1_a.Text = expected, start & " after " & ticks & " ticks gives " & F.Lb1_a.Text & ", not " & expected)
     End Sub
 
