@@ -687,8 +687,8 @@ Public Class Form1
 #Region " 受信 シリアル受信時のイベントハンドラ "
 
     ''' <summary>
-    ''' Runs on a worker thread, so each byte is passed to Rx_Main through Invoke, which waits for
-    ''' the UI thread. Any exception ends this batch without a message.
+    ''' Runs on a worker thread, so each byte is passed to Rx_Main through BeginInvoke, which queues
+    ''' it for the UI thread without waiting. Any exception ends this batch without a message.
     ''' </summary>
     Private Sub SerialPort1_DataReceived( _
             ByVal sender As Object, _
@@ -706,7 +706,7 @@ Public Class Form1
             SerialPort1.Read(rx, 0, lenght)' 入力バッファ を配列 rx にコピー
             ' -- 表示 -------------------------------
             For x As Integer = 0 To rx.Length - 1
-                Invoke(dlg1, rx(x))       ' 受信データをコントロールに書込むため Invoke を使用する
+                BeginInvoke(dlg1, rx(x))  ' 受信データをコントロールに書込むため BeginInvoke を使用する
 
             Next
         Catch ex As Exception

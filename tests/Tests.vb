@@ -253,8 +253,10 @@ Module Tests
             nine.AddRange(New Byte() {253, 253, 12, 34})
         Next
         Receive(master, nine.ToArray())
+        Application.DoEvents()
         Check(F.Tx_TB2.Text = "0Hz" AndAlso F.a_100C.Text = "0", "after nine frames " & F.Tx_TB2.Text)
         Receive(master, New Byte() {253, 0, 12, 34})
+        Application.DoEvents()
         Check(F.Tx_TB2.Text = "12340Hz", "after ten frames " & F.Tx_TB2.Text)
     End Sub
 
@@ -267,7 +269,16 @@ Module Tests
     End Sub
 
     Public Sub TestDisconnect()
-        Connect()
+        Dim master As Integer = Connect()
+        ' The board is still sending: the handler, on the port's thread, must return while the UI
+        ' thread waits for it, as SerialPort.Close does on Windows.
+        Dim handler As New Threading.Thread(Sub() Receive(master, New Byte() {253, 0, 12, 34}))
+        handler.Start()
+        Dim returned As Boolean = handler.Join(3000)
+        Do Until handler.Join(10)
+            Application.DoEvents()
+        Loop
+        Check(returned, "the receive handler waits on the UI thread")
         F.Tx_TB2.Text = "12340Hz"
         Raise(F.Bt_com, "OnClick")
         Check(F.SerialPort1.IsOpen, "closed before the tick")
