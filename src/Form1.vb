@@ -428,7 +428,9 @@ Public Class Form1
         ' F_Tx1 to "0".
         If F_Tx1.Text = 0 Then
 
+            Dim off As System.Drawing.Image = Bt_com.Image
             Bt_com.Image = System.Drawing.Image.FromFile(Application.StartupPath + "/images/Pow_off.gif")
+            off.Dispose()
 
             Try
                 SerialPort1.Close()
@@ -586,6 +588,7 @@ Public Class Form1
         Dim DA As Integer = CInt(Tx_a.Substring(2, 1))    ' 1の位を取り出します
         Dim DB As Integer = CInt(Tx_a.Substring(1, 1))    ' 10の位を取り出します
         Dim DC As Integer = CInt(Tx_a.Substring(0, 1))    ' 100の位を取り出します
+        Dim Shown() As System.Drawing.Image = {PB01.Image, PB02.Image, PB03.Image}
 
         Dim N0 As String = "/images/100.gif"
         Dim N1 As String = "/images/101.gif"
@@ -677,6 +680,11 @@ Public Class Form1
         ElseIf DC = 9 Then
             Me.PB03.Image = System.Drawing.Image.FromFile(Application.StartupPath & N9)
         End If
+
+        ' Each digit now shows a new image, so the ones it replaced are released.
+        For Each Old As System.Drawing.Image In Shown
+            Old.Dispose()
+        Next
     End Sub
 #End Region
 
