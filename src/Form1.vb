@@ -308,7 +308,7 @@ Public Class Form1
         If SerialPort1.IsOpen = False Then     ' 現在通信中でない場合
 
             SerialPort1.PortName = Lb_com3.Text
-            SerialPort1.BaudRate = "9600"
+            SerialPort1.BaudRate = 9600
             SerialPort1.Parity = IO.Ports.Parity.None
 
             Try
@@ -383,7 +383,7 @@ Public Class Form1
                 ListBox1.Items.Clear()
 
                 For i As Integer = 0 To b - 1
-                    ListBox1.Items.Add(CType(com(i), String))
+                    ListBox1.Items.Add(com(i))
 
                 Next i
             End If
@@ -497,11 +497,11 @@ Public Class Form1
                 ' direction byte, and a zero byte. Every value must fit a Byte or CByte throws.
                 Dim Tx1Data(5) As Byte
                 Tx1Data(0) = 254
-                Tx1Data(1) = CByte(a)
-                Tx1Data(2) = CByte(b)
-                Tx1Data(3) = CByte(c)
-                Tx1Data(4) = CByte(d)
-                Tx1Data(5) = CByte(f)
+                Tx1Data(1) = a
+                Tx1Data(2) = b
+                Tx1Data(3) = c
+                Tx1Data(4) = d
+                Tx1Data(5) = f
                 ByteData = Tx1Data
                 offset = 0
                 size = ByteData.Length
@@ -554,8 +554,8 @@ Public Class Form1
                     Tx1Data(1) = Tx_a_dec
                     Tx1Data(2) = Tx_b_dec
                     Tx1Data(3) = Tx_c_dec
-                    Tx1Data(4) = CByte(Data_Gb)
-                    Tx1Data(5) = CByte(RxData_dec)
+                    Tx1Data(4) = Data_Gb
+                    Tx1Data(5) = RxData_dec
                     ByteData = Tx1Data
                     offset = 0
                     size = ByteData.Length
@@ -818,7 +818,7 @@ Public Class Form1
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
 
         Dim Value1 As String = TrackBar1.Value.ToString    ' トラックバーの現在位置を代入 STRING
-        Dim Value2 As Integer = CInt(TrackBar1.Value.ToString) ' トラックバーの現在位置を代入 INT
+        Dim Value2 As Integer = TrackBar1.Value ' トラックバーの現在位置を代入 INT
 
         Lb_TB1.Text = CStr(Value2)
 
