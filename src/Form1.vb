@@ -347,7 +347,6 @@ Public Class Form1
     Private Sub ListBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox1.MouseClick
         ' The name kept in Lb_com3 becomes PortName on the next connect.
         Lb_com3.Text = ListBox1.Text
-        Dim rabel_text As String = Lb_com3.Text
 
     End Sub
 #End Region
@@ -489,10 +488,6 @@ Public Class Form1
 
                 SerialPort1.Parity = IO.Ports.Parity.None
 
-                Dim ByteData() As Byte
-                Dim offset As Integer
-                Dim size As Integer
-
                 ' Six-byte packet: 254, throttle 0 to 100, slider value 0 to 240, a zero byte, the
                 ' direction byte, and a zero byte. Every value must fit a Byte or CByte throws.
                 Dim Tx1Data(5) As Byte
@@ -502,10 +497,7 @@ Public Class Form1
                 Tx1Data(3) = c
                 Tx1Data(4) = d
                 Tx1Data(5) = f
-                ByteData = Tx1Data
-                offset = 0
-                size = ByteData.Length
-                SerialPort1.Write(ByteData, offset, size)
+                SerialPort1.Write(Tx1Data, 0, Tx1Data.Length)
 
             End If
         End If
@@ -545,10 +537,6 @@ Public Class Form1
                 Try
                     SerialPort1.Parity = IO.Ports.Parity.None
 
-                    Dim ByteData() As Byte
-                    Dim offset As Integer
-                    Dim size As Integer
-
                     Dim Tx1Data(5) As Byte
                     Tx1Data(0) = 254
                     Tx1Data(1) = Tx_a_dec
@@ -556,10 +544,7 @@ Public Class Form1
                     Tx1Data(3) = Tx_c_dec
                     Tx1Data(4) = Data_Gb
                     Tx1Data(5) = RxData_dec
-                    ByteData = Tx1Data
-                    offset = 0
-                    size = ByteData.Length
-                    SerialPort1.Write(ByteData, offset, size)
+                    SerialPort1.Write(Tx1Data, 0, Tx1Data.Length)
 
 
                 Catch ex As Exception
