@@ -691,12 +691,12 @@ Public Class Form1
         ' カレントスレッドの呼び出しリスト中にイベントを呼び出す
         Dim dlg1 As New MyDelegate(AddressOf Rx_Main)
         ' If BytesToRead is 0 the array is empty and the loop does nothing.
-        Dim lenght As Integer = SerialPort1.BytesToRead
-        Dim rx(lenght - 1) As Byte          ' 受信用バイト配列
+        Dim length As Integer = SerialPort1.BytesToRead
+        Dim rx(length - 1) As Byte          ' 受信用バイト配列
 
         Try
             ' -- 取得 -------------------------------
-            SerialPort1.Read(rx, 0, lenght)' 入力バッファ を配列 rx にコピー
+            SerialPort1.Read(rx, 0, length)' 入力バッファ を配列 rx にコピー
             ' -- 表示 -------------------------------
             For x As Integer = 0 To rx.Length - 1
                 BeginInvoke(dlg1, rx(x))  ' 受信データをコントロールに書込むため BeginInvoke を使用する
